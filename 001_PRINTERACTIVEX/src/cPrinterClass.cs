@@ -133,7 +133,7 @@ namespace PRINTER_ACTIVEX
 								// again.
 								if (count <= 1)
 								{
-									Marshal.ReleaseComObject(this.m_ConnectionPoint);
+									ReleaseConnectionPoint(this.m_ConnectionPoint);
 									this.m_ConnectionPoint = null;
 									this.m_aEventSinkHelpers = null;
 									break;
@@ -187,7 +187,7 @@ namespace PRINTER_ACTIVEX
 								this.m_ConnectionPoint.Unadvise(_cPrinter_SinkHelper.m_dwCookie);
 								if (count <= 1)
 								{
-									Marshal.ReleaseComObject(this.m_ConnectionPoint);
+									ReleaseConnectionPoint(this.m_ConnectionPoint);
 									this.m_ConnectionPoint = null;
 									this.m_aEventSinkHelpers = null;
 									break;
@@ -241,7 +241,7 @@ namespace PRINTER_ACTIVEX
 								this.m_ConnectionPoint.Unadvise(_cPrinter_SinkHelper.m_dwCookie);
 								if (count <= 1)
 								{
-									Marshal.ReleaseComObject(this.m_ConnectionPoint);
+									ReleaseConnectionPoint(this.m_ConnectionPoint);
 									this.m_ConnectionPoint = null;
 									this.m_aEventSinkHelpers = null;
 									break;
@@ -505,5 +505,11 @@ namespace PRINTER_ACTIVEX
 		[DispId(1610809463)]
 		[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
 		public virtual extern int GetPrintersX();
+
+		public virtual extern event __cPrinter_StatusPrinterEventHandler StatusPrinter;
+
+		public virtual extern event __cPrinter_StatusJobEventHandler StatusJob;
+
+		public virtual extern event __cPrinter_ErrorEventHandler Error;
 	}
 }
