@@ -9,8 +9,8 @@ Friend Class frmMain
     Private Sub cboOrientation_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboOrientation.SelectedIndexChanged
         ' The match is on the displayed item text, so renaming the items added in the designer
         ' silently stops orientation changes.
-        If cboOrientation.Text = "Landscape" Then cPrinter1.PrintOrientation = PRINTER_ACTIVEX.ePrintOrientation.pcoLandscape
-        If cboOrientation.Text = "Portrait" Then cPrinter1.PrintOrientation = PRINTER_ACTIVEX.ePrintOrientation.pcoPortrait
+        If cboOrientation.Text = "Landscape" Then cPrinter1.PrintOrientation = PRINTER_ACTIVEX.ePrintOrientation.Landscape
+        If cboOrientation.Text = "Portrait" Then cPrinter1.PrintOrientation = PRINTER_ACTIVEX.ePrintOrientation.Portrait
     End Sub
 
     Private Sub cboPrinters_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboPrinters.SelectedIndexChanged
@@ -74,7 +74,7 @@ Friend Class frmMain
         cPrinter1.LineWidth = 2000
         cPrinter1.LineAdd()
         cPrinter1.CircleColor = System.Drawing.Color.Red
-        cPrinter1.CircleFillStyle = PRINTER_ACTIVEX.eCircleFillStyle.cfsDownwardDiagonal
+        cPrinter1.CircleFillStyle = PRINTER_ACTIVEX.eCircleFillStyle.DownwardDiagonal
         cPrinter1.CircleX = 3000
         cPrinter1.CircleY = 8000
         cPrinter1.CircleRadius = 5000
