@@ -39,6 +39,7 @@ Friend Class frmMain
 
     Private Sub cmdPrintFile_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdPrintFile.Click
         If Dir$(txtFile.Text) <> "" Then
+            cPrinter1.SelectPrinter(cboPrinters.Text)
             ' The extra parentheses pass a copy of the text, not the property itself.
             cPrinter1.PrintFile((txtFile.Text), Me.Handle.ToInt32())
         Else

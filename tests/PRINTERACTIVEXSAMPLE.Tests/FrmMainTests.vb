@@ -135,12 +135,13 @@ Public NotInheritable Class FrmMainTests
     End Sub
 
     <Fact>
-    Public Sub SendFileSendsTheFileToThePrinter()
+    Public Sub SendFileSendsTheFileToTheChosenPrinter()
         File.WriteAllText(Path.Combine(folder, "C:\text_or_any_doc_file.txt"), "to the printer")
+        form.cboPrinters.SelectedIndex = 0
 
         form.cmdPrintFile.PerformClick()
 
-        Assert.Equal("to the printer", File.ReadAllText(Path.Combine(folder, "printers", "Beta", "job1", "C:\text_or_any_doc_file.txt")))
+        Assert.Equal("to the printer", File.ReadAllText(Path.Combine(folder, "printers", "Alpha", "job1", "C:\text_or_any_doc_file.txt")))
     End Sub
 
     <Fact>
