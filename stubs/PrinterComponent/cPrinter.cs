@@ -267,7 +267,7 @@ namespace PrinterComponent
 			string printer = this.selectedPrinter ?? this.GetDefaultPrinter();
 			if (!IsPrinter(printer))
 			{
-				return this.Fail("There is no printer named '" + printer + "'", 1801);
+				return this.UnknownPrinter(printer);
 			}
 			this.Page();
 			string job = NewJob(printer);
@@ -296,7 +296,7 @@ namespace PrinterComponent
 			}
 			if (!IsPrinter(printer))
 			{
-				return this.Fail("There is no printer named '" + printer + "'", 1801);
+				return this.UnknownPrinter(printer);
 			}
 			string job = NewJob(printer);
 			this.RaiseStatusJob(Path.GetFileName(job) + " on " + printer + ": spooling " + Path.GetFileName(sFile));
@@ -331,7 +331,7 @@ namespace PrinterComponent
 		{
 			if (!IsPrinter(sPrinterName))
 			{
-				return this.Fail("There is no printer named '" + sPrinterName + "'", 1801);
+				return this.UnknownPrinter(sPrinterName);
 			}
 			this.selectedPrinter = sPrinterName;
 			return 0;
@@ -348,7 +348,7 @@ namespace PrinterComponent
 		{
 			if (!IsPrinter(sPrinterName))
 			{
-				return this.Fail("There is no printer named '" + sPrinterName + "'", 1801);
+				return this.UnknownPrinter(sPrinterName);
 			}
 			File.WriteAllText(Path.Combine(Root, "default.txt"), sPrinterName);
 			return 0;
@@ -362,7 +362,7 @@ namespace PrinterComponent
 		{
 			if (!IsPrinter(sPrinterName))
 			{
-				return this.Fail("There is no printer named '" + sPrinterName + "'", 1801);
+				return this.UnknownPrinter(sPrinterName);
 			}
 			this.statusPrinter = sPrinterName;
 			this.RaiseStatusPrinter(sPrinterName);
@@ -473,6 +473,11 @@ namespace PrinterComponent
 			{
 				sink.StatusJob(status);
 			}
+		}
+
+		private int UnknownPrinter(string name)
+		{
+			return this.Fail("There is no printer named '" + name + "'", 1801);
 		}
 
 		private int Fail(string message, int number)
