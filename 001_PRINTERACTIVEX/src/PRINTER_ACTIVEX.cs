@@ -72,13 +72,12 @@ namespace PRINTER_ACTIVEX {
     }
     
     /// <summary>
-    /// The numeric values are what the component receives; two names may share one number, and then
-    /// the component cannot tell them apart.
+    /// The numeric values are what the component receives.
     /// </summary>
     [System.Runtime.InteropServices.GuidAttribute("902C4FD4-AEBB-4B8A-AC53-7EC9F10DA784")]
     public enum eCircleFillStyle {
         Solid = 0,
-        Transparent = 0,
+        Transparent = 1,
         HorizontalLine = 2,
         VerticalLine = 3,
         UpwardDiagonal = 4,

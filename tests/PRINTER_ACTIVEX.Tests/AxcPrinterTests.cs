@@ -99,6 +99,9 @@ namespace PRINTER_ACTIVEX.Tests
 			this.printer.CircleColor = Color.Lime;
 			this.printer.CircleFillStyle = eCircleFillStyle.Solid;
 			this.printer.CircleAdd();
+			this.printer.CircleX = 6000;
+			this.printer.CircleFillStyle = eCircleFillStyle.Transparent;
+			this.printer.CircleAdd();
 			this.printer.PictureX = 1500;
 			this.printer.PictureY = 12000;
 			this.printer.PictureFileAdd(ref picture);
@@ -126,6 +129,8 @@ namespace PRINTER_ACTIVEX.Tests
 			Assert.Equal(Color.White.ToArgb(), page.GetPixel(150, 410).ToArgb());
 			Assert.Equal(Color.Lime.ToArgb(), page.GetPixel(200, 600).ToArgb());
 			Assert.Equal(Color.White.ToArgb(), page.GetPixel(200, 660).ToArgb());
+			Assert.Equal(Color.Lime.ToArgb(), page.GetPixel(450, 600).ToArgb());
+			Assert.Equal(Color.White.ToArgb(), page.GetPixel(400, 600).ToArgb());
 			Assert.Equal(Color.Magenta.ToArgb(), page.GetPixel(101, 801).ToArgb());
 			Assert.Equal(Color.White.ToArgb(), page.GetPixel(121, 801).ToArgb());
 		}
