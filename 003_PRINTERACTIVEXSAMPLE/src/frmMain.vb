@@ -22,8 +22,11 @@ Friend Class frmMain
         ' unchanged.
         cPrinter1.SelectPrinter(cboPrinters.Text)
 
-        ' CInt throws on non-numeric text and rounds fractions to the nearest even number, so
-        ' "20.5" becomes 20.
+        If Not (IsNumeric(txtX.Text) And IsNumeric(txtY.Text) And IsNumeric(txtWidth.Text) And IsNumeric(txtHeight.Text)) Then
+            MsgBox("X, Y, Width and Height must be numbers")
+            Exit Sub
+        End If
+        ' CInt rounds fractions to the nearest even number, so "20.5" becomes 20.
         cPrinter1.TextX = CInt(txtX.Text)
         cPrinter1.TextY = CInt(txtY.Text)
         cPrinter1.TextWidth = CInt(txtWidth.Text)
@@ -83,7 +86,7 @@ Friend Class frmMain
         cPrinter1.CircleAdd()
         cPrinter1.PictureX = 500
         cPrinter1.PictureY = 4000
-        cPrinter1.PictureFileAdd("D:\MyCode\A\Apps\final\Basic-Activex\Controls\Printer\PrinterActiveX\control\tester.bmp")
+        cPrinter1.PictureFileAdd(System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "tester.bmp"))
         cPrinter1.PrintData()
     End Sub
 
@@ -91,8 +94,9 @@ Friend Class frmMain
         cPrinter1.SelectPrinter(cboPrinters.Text)
         cPrinter1.PictureX = 500
         cPrinter1.PictureY = 4000
-        Picture1.Image.Save("C:\pic2print.bmp")
-        cPrinter1.PictureFileAdd("C:\pic2print.bmp")
+        Dim sPicture As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "pic2print.bmp")
+        Picture1.Image.Save(sPicture)
+        cPrinter1.PictureFileAdd(sPicture)
         cPrinter1.PrintData()
     End Sub
 

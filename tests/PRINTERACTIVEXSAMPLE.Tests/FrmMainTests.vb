@@ -52,6 +52,20 @@ Public NotInheritable Class FrmMainTests
         Assert.Equal(Color.White.ToArgb(), page.GetPixel(x \ 15 - 2, y \ 15 - 2).ToArgb())
     End Sub
 
+    ''' <summary>Clicks the button and closes the message box that it shows, which it gives.</summary>
+    Private Function CloseMessageOf(ByVal button As System.Windows.Forms.Button) As System.Windows.Forms.Form
+        Dim message As System.Windows.Forms.Form = Nothing
+        Using timer As New System.Windows.Forms.Timer() With {.Interval = 100}
+            AddHandler timer.Tick, Sub()
+                                       message = System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().FirstOrDefault(Function(open) open IsNot form)
+                                       If message IsNot Nothing Then message.Close()
+                                   End Sub
+            timer.Start()
+            button.PerformClick()
+        End Using
+        Return message
+    End Function
+
     <Fact>
     Public Sub StartListsThePrintersAndSelectsTheDefaultWithItsStatus()
         Assert.Equal(New Object() {"Alpha", "Beta"}, form.cboPrinters.Items.Cast(Of Object)().ToArray())
@@ -90,6 +104,10 @@ Public NotInheritable Class FrmMainTests
         Assert.Equal(18, form.cPrinter1.TextFont.SizeInPoints)
         Assert.False(form.cPrinter1.TextFont.Bold)
         Assert.Equal("job1 on Beta: printed", form.txtJobStatus.Text)
+
+        form.txtX.Text = ""
+        Assert.NotNull(CloseMessageOf(form.cmbPrintText))
+        Assert.False(Directory.Exists(Path.Combine(folder, "printers", "Beta", "job2")))
     End Sub
 
     <Fact>
@@ -100,13 +118,9 @@ Public NotInheritable Class FrmMainTests
     End Sub
 
     <Fact>
-    Public Sub ScriptPrintsItsDrawingsAndRaisesErrorForTheMissingPicture()
-        Dim errorNumber As Integer
-        AddHandler form.cPrinter1.Error, Sub(sender, e) errorNumber = e.lErrNumber
-
+    Public Sub ScriptPrintsItsDrawingsAndTheTesterPicture()
         form.cmdScript.PerformClick()
 
-        Assert.Equal(2, errorNumber)
         Dim printed As Bitmap = Page("Beta", 1)
         ' the "Hello World!" lines from 50, 50 and 450, 450 twips, then the red line at 2000 twips
         Assert.True(Count(printed, New Rectangle(3, 3, 150, 50), Function(c) c.R < 100 AndAlso c.G < 100)(0) > 100)
@@ -114,13 +128,18 @@ Public NotInheritable Class FrmMainTests
         ' the circle, hatched: red and white inside it
         Dim red As Integer() = Count(printed, New Rectangle(180, 700, 40, 40), Function(c) c.R > 200 AndAlso c.G < 100)
         Assert.InRange(red(0), 100, 1500)
+        ' the picture at 500, 4000 twips
+        Using tester As New Bitmap(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "tester.bmp"))
+            Assert.Equal(tester.GetPixel(0, 0).ToArgb(), printed.GetPixel(500 \ 15 + 3, 4000 \ 15 + 3).ToArgb())
+        End Using
     End Sub
 
     <Fact>
     Public Sub SendPictureBoxSavesItsImageAndPrintsItAt500And4000()
         form.cmdSendPicBox.PerformClick()
 
-        Assert.True(File.Exists(Path.Combine(folder, "C:\pic2print.bmp")))
+        Assert.True(File.Exists(Path.Combine(Path.GetTempPath(), "pic2print.bmp")))
+        Assert.False(File.Exists(Path.Combine(folder, "C:\pic2print.bmp")))
         AssertDrawnFrom(Page("Beta", 1), 500, 4000, Color.Silver)
     End Sub
 
