@@ -22,29 +22,29 @@ namespace PRINTER_ACTIVEX
 		/// </summary>
 		public int m_dwCookie;
 
-		public void StatusPrinter(string a)
+		public void StatusPrinter(string sStatus)
 		{
 			// The null checks are required because a sink built for one event still receives all
 			// three calls. Events without a handler on this sink are dropped silently.
 			if (this.m_StatusPrinterDelegate != null)
 			{
-				this.m_StatusPrinterDelegate(a);
+				this.m_StatusPrinterDelegate(sStatus);
 			}
 		}
 
-		public void StatusJob(string a)
+		public void StatusJob(string sStatus)
 		{
 			if (this.m_StatusJobDelegate != null)
 			{
-				this.m_StatusJobDelegate(a);
+				this.m_StatusJobDelegate(sStatus);
 			}
 		}
 
-		public void Error(string a, int b)
+		public void Error(string sErrStr, int lErrNumber)
 		{
 			if (this.m_ErrorDelegate != null)
 			{
-				this.m_ErrorDelegate(a, b);
+				this.m_ErrorDelegate(sErrStr, lErrNumber);
 			}
 		}
 
@@ -69,18 +69,16 @@ namespace PRINTER_ACTIVEX
 
 		private void Init()
 		{
-			System.Runtime.InteropServices.ComTypes.IConnectionPoint connectionPoint = null;
 			// This GUID must match the Guid on __cPrinter. FindConnectionPoint is asked for the
 			// source interface that the sinks implement.
 			Guid eventInterfaceId = new Guid("015e0af3-d3e5-4a27-9342-910c90bd5143");
-			this.m_ConnectionPointContainer.FindConnectionPoint(ref eventInterfaceId, out connectionPoint);
-			this.m_ConnectionPoint = connectionPoint;
+			this.m_ConnectionPointContainer.FindConnectionPoint(ref eventInterfaceId, out this.m_ConnectionPoint);
 			// A fresh list is created with the connection point, so the list and the connection
 			// point are null or non-null together.
 			this.m_aEventSinkHelpers = new ArrayList();
 		}
 
-		public void add_StatusPrinter(__cPrinter_StatusPrinterEventHandler a)
+		public void add_StatusPrinter(__cPrinter_StatusPrinterEventHandler handler)
 		{
 			// add and remove both lock on this instance. Otherwise an add could call Advise on a
 			// connection point that a concurrent remove is releasing.
@@ -92,27 +90,25 @@ namespace PRINTER_ACTIVEX
 				{
 					this.Init();
 				}
-				__cPrinter_SinkHelper _cPrinter_SinkHelper = new __cPrinter_SinkHelper();
-				int dwCookie = 0;
+				__cPrinter_SinkHelper sink = new __cPrinter_SinkHelper();
 				// Every handler gets its own sink and its own Advise connection, so the component
 				// calls each sink separately for every event it raises.
-				this.m_ConnectionPoint.Advise(_cPrinter_SinkHelper, out dwCookie);
+				this.m_ConnectionPoint.Advise(sink, out sink.m_dwCookie);
 				// The cookie Advise returns is the only key Unadvise accepts, so it must be stored
 				// on the sink before the sink joins the list.
-				_cPrinter_SinkHelper.m_dwCookie = dwCookie;
-				_cPrinter_SinkHelper.m_StatusPrinterDelegate = a;
-				this.m_aEventSinkHelpers.Add(_cPrinter_SinkHelper);
+				sink.m_StatusPrinterDelegate = handler;
+				this.m_aEventSinkHelpers.Add(sink);
 			}
 		}
 
-		public void remove_StatusPrinter(__cPrinter_StatusPrinterEventHandler a)
+		public void remove_StatusPrinter(__cPrinter_StatusPrinterEventHandler handler)
 		{
 			lock (this)
 			{
 				if (this.m_aEventSinkHelpers != null)
 				{
 					int count = this.m_aEventSinkHelpers.Count;
-					int num = 0;
+					int index = 0;
 					// Nothing is done when no handler was ever added or the last one was already
 					// removed. In that case the list is null or empty, and the connection point is
 					// never touched.
@@ -120,13 +116,13 @@ namespace PRINTER_ACTIVEX
 					{
 						do
 						{
-							__cPrinter_SinkHelper _cPrinter_SinkHelper = (__cPrinter_SinkHelper)this.m_aEventSinkHelpers[num];
+							__cPrinter_SinkHelper sink = (__cPrinter_SinkHelper)this.m_aEventSinkHelpers[index];
 							// Only the first sink whose delegate equals the handler is removed. A
 							// handler added twice has two sinks and needs two removes.
-							if (_cPrinter_SinkHelper.m_StatusPrinterDelegate != null && _cPrinter_SinkHelper.m_StatusPrinterDelegate.Equals(a))
+							if (sink.m_StatusPrinterDelegate != null && sink.m_StatusPrinterDelegate.Equals(handler))
 							{
-								this.m_aEventSinkHelpers.RemoveAt(num);
-								this.m_ConnectionPoint.Unadvise(_cPrinter_SinkHelper.m_dwCookie);
+								this.m_aEventSinkHelpers.RemoveAt(index);
+								this.m_ConnectionPoint.Unadvise(sink.m_dwCookie);
 								// count was read before RemoveAt, so a value of 1 means the sink
 								// just removed was the last one. The connection point is then
 								// released and both fields are nulled, so the next add runs Init
@@ -136,22 +132,21 @@ namespace PRINTER_ACTIVEX
 									ReleaseConnectionPoint(this.m_ConnectionPoint);
 									this.m_ConnectionPoint = null;
 									this.m_aEventSinkHelpers = null;
-									break;
 								}
 								break;
 							}
 							else
 							{
-								num++;
+								index++;
 							}
 						}
-						while (num < count);
+						while (index < count);
 					}
 				}
 			}
 		}
 
-		public void add_StatusJob(__cPrinter_StatusJobEventHandler a)
+		public void add_StatusJob(__cPrinter_StatusJobEventHandler handler)
 		{
 			lock (this)
 			{
@@ -159,53 +154,50 @@ namespace PRINTER_ACTIVEX
 				{
 					this.Init();
 				}
-				__cPrinter_SinkHelper _cPrinter_SinkHelper = new __cPrinter_SinkHelper();
-				int dwCookie = 0;
-				this.m_ConnectionPoint.Advise(_cPrinter_SinkHelper, out dwCookie);
-				_cPrinter_SinkHelper.m_dwCookie = dwCookie;
-				_cPrinter_SinkHelper.m_StatusJobDelegate = a;
-				this.m_aEventSinkHelpers.Add(_cPrinter_SinkHelper);
+				__cPrinter_SinkHelper sink = new __cPrinter_SinkHelper();
+				this.m_ConnectionPoint.Advise(sink, out sink.m_dwCookie);
+				sink.m_StatusJobDelegate = handler;
+				this.m_aEventSinkHelpers.Add(sink);
 			}
 		}
 
-		public void remove_StatusJob(__cPrinter_StatusJobEventHandler a)
+		public void remove_StatusJob(__cPrinter_StatusJobEventHandler handler)
 		{
 			lock (this)
 			{
 				if (this.m_aEventSinkHelpers != null)
 				{
 					int count = this.m_aEventSinkHelpers.Count;
-					int num = 0;
+					int index = 0;
 					if (0 < count)
 					{
 						do
 						{
-							__cPrinter_SinkHelper _cPrinter_SinkHelper = (__cPrinter_SinkHelper)this.m_aEventSinkHelpers[num];
-							if (_cPrinter_SinkHelper.m_StatusJobDelegate != null && _cPrinter_SinkHelper.m_StatusJobDelegate.Equals(a))
+							__cPrinter_SinkHelper sink = (__cPrinter_SinkHelper)this.m_aEventSinkHelpers[index];
+							if (sink.m_StatusJobDelegate != null && sink.m_StatusJobDelegate.Equals(handler))
 							{
-								this.m_aEventSinkHelpers.RemoveAt(num);
-								this.m_ConnectionPoint.Unadvise(_cPrinter_SinkHelper.m_dwCookie);
+								this.m_aEventSinkHelpers.RemoveAt(index);
+								this.m_ConnectionPoint.Unadvise(sink.m_dwCookie);
 								if (count <= 1)
 								{
 									ReleaseConnectionPoint(this.m_ConnectionPoint);
 									this.m_ConnectionPoint = null;
 									this.m_aEventSinkHelpers = null;
-									break;
 								}
 								break;
 							}
 							else
 							{
-								num++;
+								index++;
 							}
 						}
-						while (num < count);
+						while (index < count);
 					}
 				}
 			}
 		}
 
-		public void add_Error(__cPrinter_ErrorEventHandler a)
+		public void add_Error(__cPrinter_ErrorEventHandler handler)
 		{
 			lock (this)
 			{
@@ -213,47 +205,44 @@ namespace PRINTER_ACTIVEX
 				{
 					this.Init();
 				}
-				__cPrinter_SinkHelper _cPrinter_SinkHelper = new __cPrinter_SinkHelper();
-				int dwCookie = 0;
-				this.m_ConnectionPoint.Advise(_cPrinter_SinkHelper, out dwCookie);
-				_cPrinter_SinkHelper.m_dwCookie = dwCookie;
-				_cPrinter_SinkHelper.m_ErrorDelegate = a;
-				this.m_aEventSinkHelpers.Add(_cPrinter_SinkHelper);
+				__cPrinter_SinkHelper sink = new __cPrinter_SinkHelper();
+				this.m_ConnectionPoint.Advise(sink, out sink.m_dwCookie);
+				sink.m_ErrorDelegate = handler;
+				this.m_aEventSinkHelpers.Add(sink);
 			}
 		}
 
-		public void remove_Error(__cPrinter_ErrorEventHandler a)
+		public void remove_Error(__cPrinter_ErrorEventHandler handler)
 		{
 			lock (this)
 			{
 				if (this.m_aEventSinkHelpers != null)
 				{
 					int count = this.m_aEventSinkHelpers.Count;
-					int num = 0;
+					int index = 0;
 					if (0 < count)
 					{
 						do
 						{
-							__cPrinter_SinkHelper _cPrinter_SinkHelper = (__cPrinter_SinkHelper)this.m_aEventSinkHelpers[num];
-							if (_cPrinter_SinkHelper.m_ErrorDelegate != null && _cPrinter_SinkHelper.m_ErrorDelegate.Equals(a))
+							__cPrinter_SinkHelper sink = (__cPrinter_SinkHelper)this.m_aEventSinkHelpers[index];
+							if (sink.m_ErrorDelegate != null && sink.m_ErrorDelegate.Equals(handler))
 							{
-								this.m_aEventSinkHelpers.RemoveAt(num);
-								this.m_ConnectionPoint.Unadvise(_cPrinter_SinkHelper.m_dwCookie);
+								this.m_aEventSinkHelpers.RemoveAt(index);
+								this.m_ConnectionPoint.Unadvise(sink.m_dwCookie);
 								if (count <= 1)
 								{
 									ReleaseConnectionPoint(this.m_ConnectionPoint);
 									this.m_ConnectionPoint = null;
 									this.m_aEventSinkHelpers = null;
-									break;
 								}
 								break;
 							}
 							else
 							{
-								num++;
+								index++;
 							}
 						}
-						while (num < count);
+						while (index < count);
 					}
 				}
 			}
@@ -263,9 +252,9 @@ namespace PRINTER_ACTIVEX
 		/// The argument must be the component itself. The cast throws InvalidCastException if the
 		/// component does not implement IConnectionPointContainer.
 		/// </summary>
-		public __cPrinter_EventProvider(object a)
+		public __cPrinter_EventProvider(object component)
 		{
-			this.m_ConnectionPointContainer = (System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)a;
+			this.m_ConnectionPointContainer = (System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)component;
 		}
 
 		public void Dispose()
