@@ -127,7 +127,7 @@ namespace PRINTER_ACTIVEX {
     }
     
     [System.Runtime.InteropServices.ComImportAttribute()]
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(16)))]
+    [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
     [System.Runtime.InteropServices.GuidAttribute("E42A4FB8-AF56-4AD9-B918-A79EB8C129D9")]
     public interface cPrinter___v0 {
         
