@@ -128,7 +128,7 @@ Friend Class frmMain
         ' The count is used as the last index, so indexes run from 1; with zero printers the list
         ' stays empty.
         For iCont = 1 To lPrinters
-            cboPrinters.Items.Add((cPrinter1.GetPrinterXVal(iCont)))
+            cboPrinters.Items.Add(cPrinter1.GetPrinterXVal(iCont))
         Next
         ' Setting Text on this DropDownList selects the matching item, which raises
         ' SelectedIndexChanged and opens status for it. If the default printer is not in the list,
@@ -140,7 +140,7 @@ Friend Class frmMain
         Dim iCont As Integer
         lPrinters = cPrinter1.GetPrintersX()
         For iCont = 1 To lPrinters
-            cboPrinters.Items.Add((cPrinter1.GetPrinterXVal(iCont)))
+            cboPrinters.Items.Add(cPrinter1.GetPrinterXVal(iCont))
         Next
         cboPrinters.Text = cPrinter1.GetDefaultPrinter()
     End Sub
